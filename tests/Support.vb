@@ -22,6 +22,7 @@ Public MustInherit Class ProgramTest
              "INSERT INTO m_nursing_data VALUES ('00001','1','1','ปวดศีรษะ',NULL),('00002','7','1','ไข้สูง',NULL),('00001','2','2','ความดันโลหิตสูง',NULL),('00003','9','1','มีรหัสแล้ว','2000017');" &
              "INSERT INTO l_nursing_data (STDCODE,STDTYPE,STDTEXT,STATUS_AF,RECNO) VALUES ('2000017','2','ความดันโลหิตต่ำ','New',1),('2000020','2','ความดันโลหิตเดิม','Inactive',2);")
         WriteDcIni("mypcu2020")
+        vTmpHcode = ""
     End Sub
 
     Protected Shared Sub WriteDcIni(ByVal password As String)
@@ -100,7 +101,7 @@ Public MustInherit Class ProgramTest
     Protected Sub WhenFileDialog(ByVal fileName As String)
         WhenOpen(Function(f) f.GetType().Name = "DialogForm",
                  Sub(f)
-                     f.Controls.OfType(Of ComboBox).First().Text = fileName
+                     f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                      f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
                  End Sub)
     End Sub
