@@ -338,6 +338,7 @@ Public Class frmAdminUpdate
     ''' </summary>
     Private Sub cboProvince_EditValueChanged(sender As Object, e As EventArgs) Handles cboProvince.EditValueChanged
         CheckBox1.Checked = False
+        tmpAmpurAction = False
         AmpurAction()
         ShowdataProvince()
     End Sub

@@ -75,6 +75,8 @@ Public Class DialogTests
     <Fact>
     Public Sub EditUnit_FromADoubleClick_ShowsTheNewValuesInTheSameView()
         Dim Main As frmAdminUpdate = StartMain()
+        Main.cboProvince.SelectedIndex = Main.cboProvince.Items.IndexOf("กรุงเทพมหานคร")
+        Main.cboAmp.SelectedIndex = Main.cboAmp.Items.IndexOf("พระนคร")
         Main.cboProvince.SelectedIndex = Main.cboProvince.Items.IndexOf("เชียงใหม่")
         WhenOpen(Of frmAddHosp)(Sub(f)
                                     Assert.Equal("00002", f.txtHospcode.Text)
