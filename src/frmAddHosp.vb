@@ -48,13 +48,10 @@ Public Class frmAddHosp
             Exit Sub
         End If
 
-        Dim Sql As String
-        If MySqlHelper.ExecuteScalar(ClsDataAccess.ConnectionString(), "SELECT HOSPCODE FROM m_mypcu2020 WHERE HOSPCODE = @HOSPCODE", New MySqlParameter("@HOSPCODE", Hcode)) Is Nothing Then
-            Sql = "INSERT INTO m_mypcu2020(HOSPCODE,HOSPSIZE,DATE_START,DATE_MA_START,DATE_MA_END,STATUS_AF,PAYMENT,D_UPDATE) VALUES(@HOSPCODE,@HOSPSIZE,@DATE_START,@DATE_MA_START,@DATE_MA_END,@STATUS_AF,@PAYMENT,DATE_FORMAT(NOW(),'%Y%m%d%H%i%s'))"
-        Else
-            Sql = "UPDATE m_mypcu2020 SET HOSPSIZE = @HOSPSIZE,DATE_START = @DATE_START,DATE_MA_START = @DATE_MA_START,DATE_MA_END = @DATE_MA_END,STATUS_AF = @STATUS_AF,PAYMENT = @PAYMENT,D_UPDATE = DATE_FORMAT(NOW(),'%Y%m%d%H%i%s') WHERE HOSPCODE = @HOSPCODE"
-        End If
-        MySqlHelper.ExecuteNonQuery(ClsDataAccess.ConnectionString(), Sql,
+        ' HOSPCODE is the key: a new code inserts the unit, a known one updates it.
+        MySqlHelper.ExecuteNonQuery(ClsDataAccess.ConnectionString(),
+                                    "INSERT INTO m_mypcu2020(HOSPCODE,HOSPSIZE,DATE_START,DATE_MA_START,DATE_MA_END,STATUS_AF,PAYMENT,D_UPDATE) VALUES(@HOSPCODE,@HOSPSIZE,@DATE_START,@DATE_MA_START,@DATE_MA_END,@STATUS_AF,@PAYMENT,DATE_FORMAT(NOW(),'%Y%m%d%H%i%s')) " &
+                                    "ON DUPLICATE KEY UPDATE HOSPSIZE = VALUES(HOSPSIZE),DATE_START = VALUES(DATE_START),DATE_MA_START = VALUES(DATE_MA_START),DATE_MA_END = VALUES(DATE_MA_END),STATUS_AF = VALUES(STATUS_AF),PAYMENT = VALUES(PAYMENT),D_UPDATE = VALUES(D_UPDATE)",
                                     New MySqlParameter("@HOSPCODE", Hcode),
                                     New MySqlParameter("@HOSPSIZE", txtHospsize.Text),
                                     New MySqlParameter("@DATE_START", DateValue(dtpDateStart)),

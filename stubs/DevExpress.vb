@@ -108,45 +108,26 @@ Namespace DevExpress.XtraEditors.Repository
         Implements ISupportInitialize
 
         Private ReadOnly _owner As LookUpEdit
-        Private _dataSource As Object
-        Private _displayMember As String = ""
 
         Friend Sub New(ByVal owner As LookUpEdit)
             _owner = owner
         End Sub
 
+        Public Property DataSource As Object
+        Public Property DisplayMember As String = ""
         Public Property ValueMember As String = ""
         Public Property ShowHeader As Boolean = True
         Public Property NullText As String = ""
         Public ReadOnly Property Buttons As New Controls.EditorButtonCollection
         Public ReadOnly Property Columns As New LookUp.LookUpColumnInfoCollection
 
-        Public Property DataSource As Object
-            Get
-                Return _dataSource
-            End Get
-            Set(ByVal value As Object)
-                _dataSource = value
-                _owner.Fill()
-            End Set
-        End Property
-
-        Public Property DisplayMember As String
-            Get
-                Return _displayMember
-            End Get
-            Set(ByVal value As String)
-                _displayMember = value
-                _owner.Fill()
-            End Set
-        End Property
-
         Friend ReadOnly Property Table As DataTable
             Get
-                Return TryCast(_dataSource, DataTable)
+                Return TryCast(DataSource, DataTable)
             End Get
         End Property
 
+        ''' <summary>Takes DataSource and DisplayMember: the rows are listed again.</summary>
         Public Sub ForceInitialize()
             _owner.Fill()
         End Sub
