@@ -48,6 +48,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             DropDownStyle = ComboBoxStyle.DropDownList
+            DrawMode = DrawMode.OwnerDrawFixed
             Properties = New Repository.RepositoryItemLookUpEdit(Me)
         End Sub
 
@@ -85,6 +86,13 @@ Namespace DevExpress.XtraEditors
             SelectedIndex = -1
             _editValue = Nothing
             _filling = False
+        End Sub
+
+        ''' <summary>Mono's ComboBox in DropDownList style draws no Thai text, so the items are drawn here.</summary>
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            e.DrawBackground()
+            If e.Index >= 0 Then TextRenderer.DrawText(e.Graphics, Items(e.Index).ToString(), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.VerticalCenter)
+            MyBase.OnDrawItem(e)
         End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
