@@ -16,46 +16,45 @@ Public Class ClsUnzip
         Dim buffer As Integer = 1
 
         zis = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
-        ze = zis.GetNextEntry()
-        Directory.CreateDirectory(ExtractDir)
+        Try
+            ze = zis.GetNextEntry()
+            Directory.CreateDirectory(ExtractDir)
 
-        While Not ze Is Nothing
+            While Not ze Is Nothing
 
-            Dim entryPath As String = GetEntryPath(ExtractDir, ze.Name)
+                Dim entryPath As String = GetEntryPath(ExtractDir, ze.Name)
 
-            If ze.IsDirectory Then
+                If ze.IsDirectory Then
 
-                Directory.CreateDirectory(entryPath)
+                    Directory.CreateDirectory(entryPath)
 
-            Else
+                Else
 
-                If Not Directory.Exists(Path.GetDirectoryName(entryPath)) Then
-                    Directory.CreateDirectory(Path.GetDirectoryName(entryPath))
+                    If Not Directory.Exists(Path.GetDirectoryName(entryPath)) Then
+                        Directory.CreateDirectory(Path.GetDirectoryName(entryPath))
+                    End If
+                    fos = New FileStream(entryPath, FileMode.Create, FileAccess.Write)
+
+                    Dim b(4096) As Byte
+                    ' Read returns 0 at the end of the current entry, so this loop copies exactly one
+                    ' file.
+                    Dim len As Integer = zis.Read(b, 0, 4096)
+                    While len > 0
+                        fos.Write(b, 0, len)
+                        len = zis.Read(b, 0, 4096)
+                    End While
+                    fos.Close()
+
                 End If
-                fos = New FileStream(entryPath, FileMode.Create, FileAccess.Write)
-
-                Dim b(4096) As Byte
-                ' Read returns 0 at the end of the current entry, so this loop copies exactly one
-                ' file.
-                Dim len As Integer = zis.Read(b, 0, 4096)
-                While len > 0
-                    fos.Write(b, 0, len)
-                    len = zis.Read(b, 0, 4096)
-                End While
-                fos.Close()
-
-            End If
-            ' A failure reading the next header ends extraction quietly; files already written
-            ' stay in place.
-            Try
+                ' A failure reading the next header is passed on to the caller; files already written
+                ' stay in place.
                 ze = zis.GetNextEntry()
-            Catch ex As System.Exception
-                ze = Nothing
-            End Try
 
-        End While
-        If Not zis Is Nothing Then zis.Close()
-        If Not fos Is Nothing Then fos.Close()
+            End While
+        Finally
+            If Not zis Is Nothing Then zis.Close()
+            If Not fos Is Nothing Then fos.Close()
+        End Try
 
     End Sub
 

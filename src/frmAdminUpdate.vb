@@ -161,10 +161,13 @@ Public Class frmAdminUpdate
         Try
             ' The name must be at least 15 characters, start with "MyPCU" and have ".zip" at index
             ' 11, as in "MyPCU123456.zip". A shorter name makes Substring throw, and the catch
-            ' then clears both labels and disables saving. This check also runs when the dialog is
-            ' cancelled and re-tests the name already shown.
-            If txtFilename.Text <> "" And txtFilename.Text.Substring(0, 5) = "MyPCU" And txtFilename.Text.Substring(11, 4) = ".zip" Then
+            ' then clears both labels and disables saving; a longer name that breaks the rule, or
+            ' none, only disables saving. This check also runs when the dialog is cancelled and
+            ' re-tests the name already shown.
+            If txtFilename.Text <> "" AndAlso (txtFilename.Text.Substring(0, 5) = "MyPCU" And txtFilename.Text.Substring(11, 4) = ".zip") Then
                 cmdSave.Enabled = True
+            Else
+                cmdSave.Enabled = False
             End If
         Catch ex As Exception
             cmdSave.Enabled = False
@@ -190,6 +193,7 @@ Public Class frmAdminUpdate
             Dim filestream As New FileStream(tmpFilepath, FileMode.Open, FileAccess.Read)
             Dim reader As New BinaryReader(filestream)
             Dim fileBytes() As Byte = File.ReadAllBytes(tmpFilepath)
+            reader.Close()
             Dim FileLength As UInt32 = CType(fileBytes.Length, UInt32)
             Dim Version = txtVersion.Text
             Dim FileName = txtFilename.Text
@@ -201,14 +205,17 @@ Public Class frmAdminUpdate
             ' The connection uses the global settings that Load read from dc.ini.
             Conn.ConnectionString = "Data Source=" & ClsDataAccess.G_DBIPServer & ";port=" & ClsDataAccess.G_DBPortServer & ";Database=" & ClsDataAccess.G_DBName & ";user id=" & ClsDataAccess.G_DBUserName & ";password=" & ClsDataAccess.G_DBPassword & ""
             Conn.Open()
-            Cmd.Connection = Conn
-            Cmd.CommandText = Sql
-            Cmd.Parameters.AddWithValue("@VERSION_CODE", Version)
-            ' The whole file is sent as a byte array parameter rather than built into the SQL
-            ' text.
-            Cmd.Parameters.AddWithValue("@FILE_UPDATE", fileBytes)
-            Cmd.ExecuteNonQuery()
-            Conn.Close()
+            Try
+                Cmd.Connection = Conn
+                Cmd.CommandText = Sql
+                Cmd.Parameters.AddWithValue("@VERSION_CODE", Version)
+                ' The whole file is sent as a byte array parameter rather than built into the SQL
+                ' text.
+                Cmd.Parameters.AddWithValue("@FILE_UPDATE", fileBytes)
+                Cmd.ExecuteNonQuery()
+            Finally
+                Conn.Close()
+            End Try
         End If
 
         tmpROWID = ""

@@ -9,6 +9,7 @@ Public Class frmNursingDataCode
     Dim tmpGencode As String = ""
     Dim tmpCheckSum As String = ""
     Dim tmpRecNO As String = ""
+    Dim tmpStdType As String = ""
     Private Shared _multiplicationTable As Integer(,)
     Private Shared _permutationTable As Integer(,)
     Private Shared _inverseTable As Integer()
@@ -484,11 +485,14 @@ Public Class frmNursingDataCode
     Private Sub GenCode()
         Dim sql_a As String = ""
 
+        ' The code and RECNO are issued for the ticked type, so that type is the one saved with them.
         If chk1_2.Checked = True Then
             sql_a = " WHERE STDTYPE = '1' "
+            tmpStdType = "1"
 
         ElseIf chk2_2.Checked = True Then
             sql_a = " WHERE STDTYPE = '2' "
+            tmpStdType = "2"
 
         End If
 
@@ -545,8 +549,9 @@ Public Class frmNursingDataCode
     End Function
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
+        If txtCode.Text = "" Or tmpHospCode = "" Then Exit Sub
         ClsBusinessEntity.Lc_BusinessEntity.Insertm_table("l_nursing_data(STDCODE,STDTYPE,STDTEXT,STATUS_AF,D_UPDATE,RECNO)", _
-                                                      "'" & SqlText(txtCode.Text) & "','" & tmpDataType & "','" & SqlText(txtSearch.Text) & "','New',DATE_FORMAT(Now(), '%Y%m%d%H%i'),'" & tmpRecNO & "'")
+                                                      "'" & SqlText(txtCode.Text) & "','" & tmpStdType & "','" & SqlText(txtSearch.Text) & "','New',DATE_FORMAT(Now(), '%Y%m%d%H%i'),'" & tmpRecNO & "'")
 
 
         ClsBusinessEntity.Lc_BusinessEntity.Updatem_table("m_nursing_data", _

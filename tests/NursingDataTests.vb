@@ -69,6 +69,17 @@ Public Class NursingDataTests
     End Sub
 
     <Fact>
+    Public Sub IssueCode_OfTheTickedType_IsStoredWithThatType()
+        WithNursingData(Sub(f)
+                            ChooseItem(f, "ปวดศีรษะ")
+                            Click(f.chk2_2)
+                            f.cmdBrowse.PerformClick()
+                            f.cmdSave.PerformClick()
+                        End Sub)
+        Assert.Equal("2|3", Scalar("SELECT CONCAT_WS('|',STDTYPE,RECNO) FROM l_nursing_data WHERE STDCODE = '2000038'"))
+    End Sub
+
+    <Fact>
     Public Sub Search_FindsActiveStandardsOfTheChosenType()
         Dim Found As New List(Of String())
         WithNursingData(Sub(f)

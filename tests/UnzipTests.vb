@@ -27,6 +27,16 @@ Public Class UnzipTests
     End Sub
 
     <Fact>
+    Public Sub ExtractArchive_TruncatedInTheNextEntryHeader_Throws()
+        Dim ZipPath As String = MakeZip("a.txt", "b.txt")
+        Dim Bytes() As Byte = File.ReadAllBytes(ZipPath)
+        Dim Second As Integer = Text.Encoding.ASCII.GetString(Bytes).IndexOf("PK" & ChrW(3) & ChrW(4), 4)
+        File.WriteAllBytes(ZipPath, Bytes.Take(Second + 10).ToArray())
+
+        Assert.ThrowsAny(Of Exception)(Sub() ClsUnzip.unzip.ExtractArchive(ZipPath, Path.Combine(Path.GetTempPath(), "unzip-" & Guid.NewGuid().ToString("N"))))
+    End Sub
+
+    <Fact>
     Public Sub ExtractArchive_EntryOutsideTheFolder_Throws()
         Dim Folder As String = Path.Combine(Path.GetTempPath(), "unzip-" & Guid.NewGuid().ToString("N"))
 

@@ -23,6 +23,12 @@ Public Class UploadTests
         Assert.Equal("", Main.txtVersion.Text)
         Assert.Equal("", Main.txtFilename.Text)
         Assert.False(Main.cmdSave.Enabled)
+
+        WhenFileDialog(ZipFile("MyPCU123456.zip"))
+        Main.cmdBrowse.PerformClick()
+        WhenFileDialog(ZipFile("MyPCU_wrong_name.zip"))
+        Main.cmdBrowse.PerformClick()
+        Assert.False(Main.cmdSave.Enabled)
     End Sub
 
     <Fact>
