@@ -13,7 +13,6 @@ Public Class ClsUnzip
         Dim zis As ZipInputStream
         Dim ze As ZipEntry
         Dim fos As FileStream
-        Dim buffer As Integer = 1
 
         zis = New ZipInputStream(New FileStream(zipFilename, FileMode.Open, FileAccess.Read))
         Try

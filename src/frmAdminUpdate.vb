@@ -21,11 +21,6 @@ Public Class frmAdminUpdate
         ToolStripStatusLabel1.Visible = False
         cmdSave.Enabled = False
 
-        Dim vPassword As String = ""
-        Dim dbHost As String = ""
-        Dim dbPort As String = ""
-        Dim dbUser As String = ""
-
         Try
 
             Dim Path = Application.StartupPath & "\dc.ini"
@@ -188,15 +183,12 @@ Public Class frmAdminUpdate
         Dim Sql As String = ""
         Dim Conn As New MySqlConnection
         Dim Cmd As New MySqlCommand
-        Dim VisitRowID As String = ""
         If txtFilename.Text <> "" Then
             Dim filestream As New FileStream(tmpFilepath, FileMode.Open, FileAccess.Read)
             Dim reader As New BinaryReader(filestream)
             Dim fileBytes() As Byte = File.ReadAllBytes(tmpFilepath)
             reader.Close()
-            Dim FileLength As UInt32 = CType(fileBytes.Length, UInt32)
             Dim Version = txtVersion.Text
-            Dim FileName = txtFilename.Text
             Dim Updated As String = CStr(ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(0, 4) - 543) & ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(4, 10)
 
             ' Only the row with ROWID '1' is updated, so every upload replaces the previously
@@ -276,7 +268,6 @@ Public Class frmAdminUpdate
     End Sub
 
     Private Sub BetterDisplayData(ByVal ds As DataSet)
-        Dim Group As String() = Nothing
         Dim drow As DataRow
 
         Try

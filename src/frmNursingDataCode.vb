@@ -303,7 +303,6 @@ Public Class frmNursingDataCode
 
     End Sub
     Private Sub BetterDisplayData(ByVal ds As DataSet)
-        Dim arr_color() As String = Nothing
         Dim item As DataRow
         Try
             BetterListView1.Items.Clear()
@@ -429,7 +428,6 @@ Public Class frmNursingDataCode
     End Sub
 
     Private Sub BetterDisplayData2(ByVal ds As DataSet)
-        Dim arr_color() As String = Nothing
         Dim item As DataRow
         Try
             BetterListView2.Items.Clear()
