@@ -184,10 +184,7 @@ Public Class frmAdminUpdate
         Dim Conn As New MySqlConnection
         Dim Cmd As New MySqlCommand
         If txtFilename.Text <> "" Then
-            Dim filestream As New FileStream(tmpFilepath, FileMode.Open, FileAccess.Read)
-            Dim reader As New BinaryReader(filestream)
             Dim fileBytes() As Byte = File.ReadAllBytes(tmpFilepath)
-            reader.Close()
             Dim Version = txtVersion.Text
             Dim Updated As String = CStr(ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(0, 4) - 543) & ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(4, 10)
 
