@@ -41,7 +41,7 @@ Module ModVariable
             Try
                 ' Expects yyyyMMddHHmmss and adds 543 for the Buddhist-era year; "20240315093000"
                 ' gives "09:30:00". Short or malformed input returns "".
-                Dateformat = Date.ParseExact((strString.ToString.Substring(0, 4) + 543) & strString.ToString.Substring(4, 10), "yyyyMMddHHmmss", System.Globalization.CultureInfo.CurrentCulture).ToString("HH:mm:ss")
+                Dateformat = Date.ParseExact((strString.Substring(0, 4) + 543) & strString.Substring(4, 10), "yyyyMMddHHmmss", System.Globalization.CultureInfo.CurrentCulture).ToString("HH:mm:ss")
             Catch ex As Exception
                 Dateformat = ""
             End Try
@@ -56,7 +56,7 @@ Module ModVariable
             Try
                 ' "20240315" gives day 15, month 03, year 2567; the month name follows the current
                 ' culture.
-                Dateformat = Date.ParseExact((strString.ToString.Substring(0, 4) + 543) & strString.ToString.Substring(4, 4), "yyyyMMdd", System.Globalization.CultureInfo.CurrentCulture).ToString("d MMM yyyy")
+                Dateformat = Date.ParseExact((strString.Substring(0, 4) + 543) & strString.Substring(4, 4), "yyyyMMdd", System.Globalization.CultureInfo.CurrentCulture).ToString("d MMM yyyy")
             Catch ex As Exception
                 Dateformat = ""
             End Try

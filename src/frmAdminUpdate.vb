@@ -294,7 +294,7 @@ Public Class frmAdminUpdate
                     .Items(i).SubItems.Add(drow("AMPHUR_NAME").ToString).AlignHorizontal = TextAlignmentHorizontal.Center
                     .Items(i).SubItems.Add(drow("HOSPSIZE").ToString).AlignHorizontal = TextAlignmentHorizontal.Center
                     If drow("DATE_START") <> "" Then
-                        .Items(i).SubItems.Add(Thaidate(drow("DATE_START")).ToString).AlignHorizontal = TextAlignmentHorizontal.Center
+                        .Items(i).SubItems.Add(Thaidate(drow("DATE_START"))).AlignHorizontal = TextAlignmentHorizontal.Center
                     Else
                         .Items(i).SubItems.Add("").AlignHorizontal = TextAlignmentHorizontal.Center
                     End If
@@ -304,7 +304,7 @@ Public Class frmAdminUpdate
                         .Items(i).SubItems.Add("ยังไม่ชำระเงิน").AlignHorizontal = TextAlignmentHorizontal.Center
                     End If
                     If drow("DATE_MA_END") <> "" Then
-                        .Items(i).SubItems.Add(Thaidate(drow("DATE_MA_END")).ToString).AlignHorizontal = TextAlignmentHorizontal.Center
+                        .Items(i).SubItems.Add(Thaidate(drow("DATE_MA_END"))).AlignHorizontal = TextAlignmentHorizontal.Center
                     Else
                         .Items(i).SubItems.Add("").AlignHorizontal = TextAlignmentHorizontal.Center
                     End If

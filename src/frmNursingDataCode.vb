@@ -309,7 +309,7 @@ Public Class frmNursingDataCode
             BetterListView1.BeginUpdate()
             BetterListView1.SuspendSort()
 
-            For i As Integer = 0 To ds.Tables(0).Rows.Count - 1 Step 1
+            For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 item = ds.Tables(0).Rows(i)
 
                 If item("DATA_TYPE") = "1" Then
@@ -434,7 +434,7 @@ Public Class frmNursingDataCode
             BetterListView2.BeginUpdate()
             BetterListView2.SuspendSort()
 
-            For i As Integer = 0 To ds.Tables(0).Rows.Count - 1 Step 1
+            For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 item = ds.Tables(0).Rows(i)
 
                 If item("STDTYPE") = "1" Then
