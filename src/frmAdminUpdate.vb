@@ -186,7 +186,6 @@ Public Class frmAdminUpdate
         If txtFilename.Text <> "" Then
             Dim fileBytes() As Byte = File.ReadAllBytes(tmpFilepath)
             Dim Version = txtVersion.Text
-            Dim Updated As String = CStr(ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(0, 4) - 543) & ClsBusiness.Lc_Business.MySQL_Sysdate.ToString.Substring(4, 10)
 
             ' Only the row with ROWID '1' is updated, so every upload replaces the previously
             ' stored version and file.
