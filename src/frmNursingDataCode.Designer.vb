@@ -36,7 +36,7 @@ Partial Class frmNursingDataCode
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txtCode = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.cmdBrowse = New System.Windows.Forms.Button()
+        Me.cmdGenCode = New System.Windows.Forms.Button()
         Me.cmdSave = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.chk2_2 = New System.Windows.Forms.CheckBox()
@@ -186,16 +186,16 @@ Partial Class frmNursingDataCode
         Me.Label2.Text = "รหัส"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'cmdBrowse
+        'cmdGenCode
         '
-        Me.cmdBrowse.Image = Global.MyPCU_Update.My.Resources.Resources.a_edit4
-        Me.cmdBrowse.Location = New System.Drawing.Point(792, 351)
-        Me.cmdBrowse.Name = "cmdBrowse"
-        Me.cmdBrowse.Size = New System.Drawing.Size(114, 28)
-        Me.cmdBrowse.TabIndex = 1290
-        Me.cmdBrowse.Text = "ออกรหัสใหม่"
-        Me.cmdBrowse.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me.cmdBrowse.UseVisualStyleBackColor = True
+        Me.cmdGenCode.Image = Global.MyPCU_Update.My.Resources.Resources.a_edit4
+        Me.cmdGenCode.Location = New System.Drawing.Point(792, 351)
+        Me.cmdGenCode.Name = "cmdGenCode"
+        Me.cmdGenCode.Size = New System.Drawing.Size(114, 28)
+        Me.cmdGenCode.TabIndex = 1290
+        Me.cmdGenCode.Text = "ออกรหัสใหม่"
+        Me.cmdGenCode.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.cmdGenCode.UseVisualStyleBackColor = True
         '
         'cmdSave
         '
@@ -249,7 +249,7 @@ Partial Class frmNursingDataCode
         Me.Controls.Add(Me.chk2_2)
         Me.Controls.Add(Me.chk1_2)
         Me.Controls.Add(Me.cmdSave)
-        Me.Controls.Add(Me.cmdBrowse)
+        Me.Controls.Add(Me.cmdGenCode)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.txtCode)
         Me.Controls.Add(Me.Label1)
@@ -288,7 +288,7 @@ Partial Class frmNursingDataCode
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtCode As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents cmdBrowse As System.Windows.Forms.Button
+    Friend WithEvents cmdGenCode As System.Windows.Forms.Button
     Friend WithEvents cmdSave As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents chk2_2 As System.Windows.Forms.CheckBox

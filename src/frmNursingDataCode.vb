@@ -474,7 +474,7 @@ Public Class frmNursingDataCode
 
     End Sub
 
-    Private Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
+    Private Sub cmdGenCode_Click(sender As Object, e As EventArgs) Handles cmdGenCode.Click
 
         GenCode()
         txtCode.Text = tmpGencode

@@ -44,7 +44,7 @@ Public Class NursingDataTests
                             Assert.True(f.chk1_2.Checked)
                             Assert.False(f.chk2_2.Checked)
 
-                            f.cmdBrowse.PerformClick()
+                            f.cmdGenCode.PerformClick()
                             Assert.Equal("1000015", f.txtCode.Text)
                             f.cmdSave.PerformClick()
 
@@ -62,7 +62,7 @@ Public Class NursingDataTests
         Dim Code As String = ""
         WithNursingData(Sub(f)
                             ChooseItem(f, "ไข้สูง")
-                            f.cmdBrowse.PerformClick()
+                            f.cmdGenCode.PerformClick()
                             Code = f.txtCode.Text
                         End Sub)
         Assert.Equal("1000062", Code)
@@ -73,7 +73,7 @@ Public Class NursingDataTests
         WithNursingData(Sub(f)
                             ChooseItem(f, "ปวดศีรษะ")
                             Click(f.chk2_2)
-                            f.cmdBrowse.PerformClick()
+                            f.cmdGenCode.PerformClick()
                             f.cmdSave.PerformClick()
                         End Sub)
         Assert.Equal("2|3", Scalar("SELECT CONCAT_WS('|',STDTYPE,RECNO) FROM l_nursing_data WHERE STDCODE = '2000038'"))
