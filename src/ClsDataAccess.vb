@@ -11,7 +11,7 @@ Public Class ClsDataAccess
     Public Shared G_DBName As String = ""
     Public Shared Lc_DataAcc As New ClsDataAccess
 
-    ''' <summary>The connection string as cmdSave builds it.</summary>
+    ''' <summary>The connection string for the current settings, used by every connection the program opens.</summary>
     Public Shared Function ConnectionString() As String
         Return "Data Source=" & G_DBIPServer & ";port=" & G_DBPortServer & ";Database=" & G_DBName & ";user id=" & G_DBUserName & ";password=" & G_DBPassword & ""
     End Function

@@ -191,7 +191,7 @@ Public Class frmAdminUpdate
             ' stored version and file.
             Sql = "UPDATE l_version SET VERSION = @VERSION_CODE,PROGRAM_FILE = @FILE_UPDATE WHERE ROWID = '1'"
             ' The connection uses the global settings that Load read from dc.ini.
-            Conn.ConnectionString = "Data Source=" & ClsDataAccess.G_DBIPServer & ";port=" & ClsDataAccess.G_DBPortServer & ";Database=" & ClsDataAccess.G_DBName & ";user id=" & ClsDataAccess.G_DBUserName & ";password=" & ClsDataAccess.G_DBPassword & ""
+            Conn.ConnectionString = ClsDataAccess.ConnectionString()
             Conn.Open()
             Try
                 Cmd.Connection = Conn
